@@ -1,0 +1,45 @@
+Module MyModule
+    Public Sub Main()
+        Dim LCmdArg() As String
+        Dim command As String
+        LCmdArg = Environment.GetCommandLineArgs()
+
+        ' Element 0 is the program itself.
+        If LCmdArg.Length = 1 Then
+            command = "name"
+        Else
+            command = LCmdArg(1)
+        End If
+
+        ' Shift swaps the mode, and any argument other than "name" becomes "name".
+        If My.Computer.Keyboard.ShiftKeyDown Then
+            If command = "name" Then
+                command = "path"
+            Else
+                command = "name"
+            End If
+        End If
+
+        Dim result As String = ""
+        Dim str As String
+        Dim delimStr As String = "\"
+        Dim delimiter As Char() = delimStr.ToCharArray()
+
+        If My.Computer.Clipboard.ContainsFileDropList Then
+            Dim fileName As System.Collections.Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList
+            For Each file In fileName
+                If command = "path" Then
+                    result = result & file & vbNewLine
+                Else
+                    str = file
+                    ' Only backslash splits, so "C:\a\b.txt" gives "b.txt".
+                    Dim words() As String = str.Split(delimiter)
+                    result = result & words(words.Length - 1) & vbNewLine
+                End If
+            Next
+            ' This replaces the file list with text, and even the last line ends in a newline.
+            My.Computer.Clipboard.SetText(result)
+        End If
+    End Sub
+
+End Module
