@@ -26,8 +26,8 @@ Module MyModule
         Dim delimiter As Char() = delimStr.ToCharArray()
 
         If My.Computer.Clipboard.ContainsFileDropList Then
-            Dim fileName As System.Collections.Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList
-            For Each file In fileName
+            Dim files As System.Collections.Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList
+            For Each file In files
                 If command = "path" Then
                     result = result & file & vbNewLine
                 Else
