@@ -1,14 +1,14 @@
 Module MyModule
     Public Sub Main()
-        Dim LCmdArg() As String
+        Dim args() As String
         Dim command As String
-        LCmdArg = Environment.GetCommandLineArgs()
+        args = Environment.GetCommandLineArgs()
 
         ' Element 0 is the program itself.
-        If LCmdArg.Length = 1 Then
+        If args.Length = 1 Then
             command = "name"
         Else
-            command = LCmdArg(1)
+            command = args(1)
         End If
 
         ' Shift swaps the mode, and any argument other than "name" becomes "name".
