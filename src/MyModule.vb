@@ -21,19 +21,17 @@ Module MyModule
         End If
 
         Dim result As String = ""
-        Dim str As String
         Dim delimStr As String = "\"
         Dim delimiter As Char() = delimStr.ToCharArray()
 
         If My.Computer.Clipboard.ContainsFileDropList Then
             Dim files As System.Collections.Specialized.StringCollection = My.Computer.Clipboard.GetFileDropList
-            For Each file In files
+            For Each file As String In files
                 If command = "path" Then
                     result = result & file & vbNewLine
                 Else
-                    str = file
                     ' Only backslash splits, so "C:\a\b.txt" gives "b.txt".
-                    Dim words() As String = str.Split(delimiter)
+                    Dim words() As String = file.Split(delimiter)
                     result = result & words(words.Length - 1) & vbNewLine
                 End If
             Next
