@@ -21,6 +21,7 @@ Namespace My
             Dim xclip = Process.Start(New ProcessStartInfo("xclip", "-sel clip") With {.UseShellExecute = False, .RedirectStandardInput = True})
             xclip.StandardInput.Write(text)
             xclip.StandardInput.Close()
+            xclip.WaitForExit()
         End Sub
     End Class
 End Namespace
